@@ -113,14 +113,13 @@ Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' Every page's Enabled flag is flipped, not cleared, so the result depends on the state before
-    ''' the call. Only the target page is forced on afterwards. Page indices are 0 central
+    ''' Every page is disabled, then only the target page is enabled. Page indices are 0 central
     ''' connection, 1 store and till, 2 fetched values, 3 till connection, 4 update, 5 check.
     ''' </summary>
     Private Sub EnableTab(ByVal tabIndex As Integer, ByVal focusControl As Control)
         Dim i As Integer = 0
         For i = 0 To Me.TabControl1.TabCount - 1
-            Me.TabControl1.TabPages(i).Enabled = (Not Me.TabControl1.TabPages(i).Enabled)
+            Me.TabControl1.TabPages(i).Enabled = False
         Next
         Me.TabControl1.SelectedTab = Me.TabControl1.TabPages(tabIndex)
         Me.TabControl1.TabPages(tabIndex).Enabled = True
