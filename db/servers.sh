@@ -42,8 +42,15 @@ for db in central till; do
   isql-fb -q -i "$run/fb-$db.sql"
 done
 
+# The MS SQL Server stand-in, handing its work on to the PostgreSQL databases above.
+dotnet build -v q -nologo "$here/../stubs/SqlServer" >/dev/null
+nohup dotnet "$here/../stubs/SqlServer/bin/Debug/net10.0/SqlServer.dll" "$sqlport" "Host=127.0.0.1;Port=$pgport" \
+  >"$run/sqlserver.log" 2>&1 &
+for i in $(seq 30); do (exec 3<>/dev/tcp/127.0.0.1/$sqlport) 2>/dev/null && break; sleep 1; done
+
 cat <<EOT
 Servers are up. What to type into the form (user $user, password $password):
-  PostgreSQL Server: server 127.0.0.1, port $pgport, database central (till: none)
+  PostgreSQL Server: server 127.0.0.1, port $pgport, database central
   Firebird:          server 127.0.0.1, database $run/fb/central.fdb (till: $run/fb/till.fdb)
+  MS SQL Server:     server 127.0.0.1,$sqlport, database central (till: till)
 EOT
