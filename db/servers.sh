@@ -13,7 +13,9 @@ user=replacedb
 password=replacedb
 
 # PostgreSQL: a cluster in $run/pg, password logins over TCP.
-if [ -f "$run/pg/postmaster.pid" ]; then runuser -u postgres -- $pgbin/pg_ctl -D "$run/pg" -m fast stop; fi
+if [ -d "$run/pg" ] && runuser -u postgres -- $pgbin/pg_ctl -D "$run/pg" status >/dev/null; then
+  runuser -u postgres -- $pgbin/pg_ctl -D "$run/pg" -m fast stop
+fi
 pkill -f "SqlServer.dll" || true
 rm -rf "$run"
 install -d -m 755 "$run"
