@@ -2,7 +2,7 @@ Imports Microsoft.Win32
 
 ''' <summary>Page 0 and 1: the central database on PostgreSQL and Firebird.</summary>
 Public Class CentralTests
-    Private Shared ReadOnly IdTables As String() = {"SESS", "WORKDAY", "ZREP", "CASHIO"}
+    Friend Shared ReadOnly IdTables As String() = {"SESS", "WORKDAY", "ZREP", "CASHIO"}
 
     ''' <summary>Ids of a store and till in the central database, each table's highest being
     ''' top + 10 * its place, beside larger ids of another store and another till.</summary>

@@ -2,7 +2,6 @@
 Public Class TillTests
     Friend Shared ReadOnly SalesTables As String() = {"SALESEXT", "SALES", "CASHIO", "SESSEND", "SESS", "ZREP", "WORKDAYEND", "WORKDAY", "SYSLOG"}
     Friend Shared ReadOnly PriceTables As String() = {"PACKPRC", "SAREAOFFER", "SAREAMSGSUB", "SAREACASHIER", "SAREACLNTGRP", "SAREACLNTFORM", "SAREATXTBIN", "SAREAPRC"}
-    Private Shared ReadOnly PkNames As String() = {"SESS", "WORKDAY", "ZREP", "CASHIO"}
 
     ''' <summary>One row in each table that the update may empty, PKHOLDER at 1 and the price
     ''' tables' DATASYNCDIRS rows at 5.</summary>
@@ -13,7 +12,7 @@ Public Class TillTests
         For Each table In SalesTables.Concat(PriceTables)
             Wizard.Sql("till", firebird, $"INSERT INTO {table} ({If(table = "SYSLOG", "UPDATENUM", table & "ID")}) VALUES (@p0)", 1L)
         Next
-        For Each name In PkNames
+        For Each name In CentralTests.IdTables
             Wizard.Sql("till", firebird, "INSERT INTO PKHOLDER (TABLENAME, LASTPK) VALUES (@p0, @p1)", name, 1L)
         Next
         For Each name In PriceTables
@@ -30,7 +29,7 @@ Public Class TillTests
     End Function
 
     Friend Shared Function LastPks(firebird As Boolean) As Long()
-        Return PkNames.Select(Function(n) CLng(Wizard.Sql("till", firebird, "SELECT LASTPK FROM PKHOLDER WHERE TABLENAME = @p0", n))).ToArray()
+        Return CentralTests.IdTables.Select(Function(n) CLng(Wizard.Sql("till", firebird, "SELECT LASTPK FROM PKHOLDER WHERE TABLENAME = @p0", n))).ToArray()
     End Function
 
     ''' <summary>Runs the wizard to page 4 with the ids of a store and till read from central
