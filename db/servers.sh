@@ -16,7 +16,12 @@ password=replacedb
 if [ -d "$run/pg" ] && runuser -u postgres -- $pgbin/pg_ctl -D "$run/pg" status >/dev/null; then
   runuser -u postgres -- $pgbin/pg_ctl -D "$run/pg" -m fast stop
 fi
-pkill -f "SqlServer.dll" || true
+# The MS SQL Server stand-in of the last run, by the id it left in $run/sqlserver.pid.
+if [ -f "$run/sqlserver.pid" ]; then
+  pid=$(cat "$run/sqlserver.pid")
+  kill "$pid" 2>/dev/null || true
+  while kill -0 "$pid" 2>/dev/null; do sleep 0.2; done
+fi
 rm -rf "$run"
 install -d -m 755 "$run"
 install -d -o postgres -g postgres "$run/pg"
@@ -48,6 +53,7 @@ done
 dotnet build -v q -nologo "$here/../stubs/SqlServer" >/dev/null
 nohup dotnet "$here/../stubs/SqlServer/bin/Debug/net10.0/SqlServer.dll" "$sqlport" "Host=127.0.0.1;Port=$pgport" \
   >"$run/sqlserver.log" 2>&1 &
+echo $! > "$run/sqlserver.pid"
 for i in $(seq 30); do (exec 3<>/dev/tcp/127.0.0.1/$sqlport) 2>/dev/null && break; sleep 1; done
 
 cat <<EOT
