@@ -135,6 +135,7 @@ Public Class Form1
                     builder.Password = Me.txtUserPassword.Text
                     builder.Item("Initial Catalog") = Me.txtDataServerName.Text
                     Dim sConnString As String = builder.ConnectionString
+                    Me.mySQLConn?.Close()
                     Me.mySQLConn = New SqlConnection(sConnString)
                     Me.mySQLConn.Open()
                 Case TypeOfSql.PostgreSQLServer
@@ -146,6 +147,7 @@ Public Class Form1
                             Me.txtUserName.Text, _
                             Me.txtUserPassword.Text, _
                             Me.txtDataServerName.Text)
+                    Me.myNpgSQLConn?.Close()
                     Me.myNpgSQLConn = New NpgsqlConnection(connString)
                     Me.myNpgSQLConn.Open()
                 Case TypeOfSql.Firebird
@@ -159,17 +161,18 @@ Public Class Form1
 
                     ' For Firebird the database name box holds the database file path, which can
                     ' be picked with btnPathDB.
+                    Me.fbSourceConn.Close()
                     Me.fbSourceConn = New FbConnection(connectionString)
                     Me.fbSourceConn.Open()
 
             End Select
-            ' Every TextBox in the group, the password box included, is written to the registry.
-            ' This happens only after the connection opened, because a failed Open jumps to the
-            ' Catch.
+            ' Every TextBox in the group is written to the registry, the password box as "" so that
+            ' no password is kept. This happens only after the connection opened, because a failed
+            ' Open jumps to the Catch.
             Dim ctrl As Control
             For Each ctrl In Me.GroupBox1.Controls
                 If ctrl.GetType Is GetType(TextBox) Then
-                    SaveUserData(ctrl.Name, ctrl.Text)
+                    SaveUserData(ctrl.Name, If(ctrl Is Me.txtUserPassword, "", ctrl.Text))
                 End If
                 If ctrl.GetType Is GetType(ComboBox) Then
                     SaveUserData(ctrl.Name, Me.cbServerType.SelectedIndex)
@@ -295,9 +298,10 @@ Public Class Form1
             Dim commandName As String = System.IO.Path.GetFileName(System.Environment.GetCommandLineArgs()(0))
 
             ' Открытие ключа  
-            Dim myKey As RegistryKey = Registry.CurrentUser.CreateSubKey(commandName)
-            ' Запись значения параметра для следующего запуска приложения.
-            myKey.SetValue(key, keyData)
+            Using myKey As RegistryKey = Registry.CurrentUser.CreateSubKey(commandName)
+                ' Запись значения параметра для следующего запуска приложения.
+                myKey.SetValue(key, keyData)
+            End Using
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
@@ -315,13 +319,14 @@ Public Class Form1
             Dim commandName As String = System.IO.Path.GetFileName(System.Environment.GetCommandLineArgs()(0))
 
             ' Открытие ключа  
-            Dim myKey As RegistryKey = Registry.CurrentUser.OpenSubKey(commandName)
-            ' Считывание значения ключа  параметров, если они были 
-            ' сохранены при последнем  выполнении приложения. 
-            If Not (myKey Is Nothing) Then
-                ' Загрузка ранее сохраненных значений свойств
-                Return myKey.GetValue(key)
-            End If
+            Using myKey As RegistryKey = Registry.CurrentUser.OpenSubKey(commandName)
+                ' Считывание значения ключа  параметров, если они были 
+                ' сохранены при последнем  выполнении приложения. 
+                If Not (myKey Is Nothing) Then
+                    ' Загрузка ранее сохраненных значений свойств
+                    Return myKey.GetValue(key)
+                End If
+            End Using
         Catch ex As Exception
             MsgBox(ex.Message)
             Return ""
@@ -373,7 +378,8 @@ Public Class Form1
 
     ''' <summary>
     ''' Returns the highest id of the chosen kind for the store and till in the central database, as
-    ''' text. The store and till boxes must hold whole numbers for CLng.
+    ''' text. The store and till boxes must hold whole numbers for CLng. An exception goes on to
+    ''' ShowData.
     ''' </summary>
     Private Function GetSingleDataFromDB(ByVal sarea As String, ByVal systemid As String, ByVal typeOfGetData As Integer, ByVal typeOfSQLDB As Integer) As String
         Dim sSQLStr As String = ""
@@ -426,21 +432,20 @@ Public Class Form1
                 GetSingleDataFromDB = CType(0, String)
             End If
         Catch ex As Exception
-            MsgBox(ex.Message)
-            GetSingleDataFromDB = CType(0, String)
+            Throw
         Finally
             Select Case typeOfSQLDB
                 Case TypeOfSql.SQLServer
                     Me.dbCmd = Nothing
-                    Me.dbReader.Close()
+                    Me.dbReader?.Close()
                     Me.dbReader = Nothing
                 Case TypeOfSql.PostgreSQLServer
                     Me.pgDbCmd = Nothing
-                    Me.pgDbReader.Close()
+                    Me.pgDbReader?.Close()
                     Me.pgDbReader = Nothing
                 Case TypeOfSql.Firebird
                     Me.fbCmd = Nothing
-                    Me.fbReader.Close()
+                    Me.fbReader?.Close()
                     Me.fbReader = Nothing
             End Select
         End Try
@@ -449,7 +454,7 @@ Public Class Form1
     ''' <summary>
     ''' Reads PKHOLDER.LASTPK from the till database, through fbConn when chkFBDB is checked and
     ''' mySQLCashDeskConn otherwise. With several matching rows the last one read wins. With none
-    ''' the result is never assigned and stays Nothing. An exception is shown and gives "0".
+    ''' the result is never assigned and stays Nothing. An exception goes on to ShowCashDeskData.
     ''' </summary>
     Private Function GetDataFromCashDesk(ByVal dataType As Integer) As String
         Dim sSQLStr As String = ""
@@ -490,8 +495,7 @@ Public Class Form1
                 GetDataFromCashDesk = CType(0, String)
             End If
         Catch ex As Exception
-            MsgBox(ex.Message)
-            GetDataFromCashDesk = CType(0, String)
+            Throw
         End Try
     End Function
 
@@ -518,6 +522,7 @@ Public Class Form1
                         Me.txtDBName.Text, _
                         Me.txtDBUser.Text, _
                         Me.txtDBPassword.Text)
+                Me.fbConn.Close()
                 Me.fbConn = New FirebirdSql.Data.FirebirdClient.FbConnection(connFBString)
                 Me.fbConn.Open()
                 ' ConnectionState.Open is 1 and Closed is 0, so the state converts to True once
@@ -530,6 +535,7 @@ Public Class Form1
                 builder.Item("user id") = Me.txtDBUser.Text
                 builder.Password = Me.txtDBPassword.Text
                 builder.Item("Initial Catalog") = Me.txtDBName.Text
+                Me.mySQLCashDeskConn?.Close()
                 Me.mySQLCashDeskConn = New SqlConnection(builder.ConnectionString)
                 Me.mySQLCashDeskConn.Open()
                 If Me.mySQLCashDeskConn.State Then
@@ -540,7 +546,7 @@ Public Class Form1
 
             For Each ctrl In Me.GroupBox4.Controls
                 If ctrl.GetType Is GetType(TextBox) Then
-                    SaveUserData(ctrl.Name, ctrl.Text)
+                    SaveUserData(ctrl.Name, If(ctrl Is Me.txtDBPassword, "", ctrl.Text))
                 End If
             Next ctrl
             ' Stored as -1 or 0, the form Form1_Load expects when reading it back.

@@ -47,6 +47,7 @@ Public Class CentralTests
             Assert.Equal(Form1.TypeOfSql.PostgreSQLServer, CType(again.Form.cbServerType.SelectedIndex, Form1.TypeOfSql))
             Assert.Equal(Wizard.PgPort, again.Form.txtPortPostgre.Text)
             Assert.Equal({"101", "1"}, {again.Form.txtSarea.Text, again.Form.txtSystemID.Text})
+            Assert.Equal("", again.Form.txtUserPassword.Text)
         End Using
     End Sub
 

@@ -67,6 +67,7 @@ Public Class TillTests
         Using again As New Wizard()
             Assert.True(again.Form.chkFBDB.Checked)
             Assert.Equal(Wizard.Run & "/fb/till.fdb", again.Form.txtDBName.Text)
+            Assert.Equal("", again.Form.txtDBPassword.Text)
         End Using
     End Sub
 
