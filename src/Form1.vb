@@ -605,28 +605,28 @@ Public Class Form1
                     " WHERE TABLENAME='SESS'"
                 Using cmd As FbCommand = New FbCommand(sSQLQuery, fbConn)
                     cmd.Parameters.AddWithValue("@lastpk", CLng(Me.txtLastSess.Text))
-                    Dim intRowsAffected As Integer = cmd.ExecuteNonQuery()
+                    cmd.ExecuteNonQuery()
                 End Using
                 sSQLQuery = "UPDATE PKHOLDER " & _
                     "  SET LASTPK = @lastpk" & _
                     " WHERE TABLENAME='WORKDAY'"
                 Using cmd As FbCommand = New FbCommand(sSQLQuery, fbConn)
                     cmd.Parameters.AddWithValue("@lastpk", CLng(Me.txtLastWorkDay.Text))
-                    Dim intRowsAffected As Integer = cmd.ExecuteNonQuery()
+                    cmd.ExecuteNonQuery()
                 End Using
                 sSQLQuery = "UPDATE PKHOLDER " & _
                     "  SET LASTPK = @lastpk" & _
                     " WHERE TABLENAME='ZREP'"
                 Using cmd As FbCommand = New FbCommand(sSQLQuery, fbConn)
                     cmd.Parameters.AddWithValue("@lastpk", CLng(Me.txtLastZRep.Text))
-                    Dim intRowsAffected As Integer = cmd.ExecuteNonQuery()
+                    cmd.ExecuteNonQuery()
                 End Using
                 sSQLQuery = "UPDATE PKHOLDER " & _
                     "  SET LASTPK = @lastpk" & _
                     " WHERE TABLENAME='CASHIO'"
                 Using cmd As FbCommand = New FbCommand(sSQLQuery, fbConn)
                     cmd.Parameters.AddWithValue("@lastpk", CLng(Me.txtLastInput.Text))
-                    Dim intRowsAffected As Integer = cmd.ExecuteNonQuery()
+                    cmd.ExecuteNonQuery()
                 End Using
                 ' SALESEXT, SESSEND and WORKDAYEND are emptied before SALES, SESS and WORKDAY, and
                 ' the same order is used in both branches. SYSLOG is emptied outright here, unlike
@@ -634,39 +634,39 @@ Public Class Form1
                 If Me.chkDelSalesData.Checked Then
                     sSQLQuery = "DELETE FROM SALESEXT"
                     Using cmd As FbCommand = New FbCommand(sSQLQuery, fbConn)
-                        Dim intRowsAffected As Integer = cmd.ExecuteNonQuery()
+                        cmd.ExecuteNonQuery()
                     End Using
                     sSQLQuery = "DELETE FROM SALES"
                     Using cmd As FbCommand = New FbCommand(sSQLQuery, fbConn)
-                        Dim intRowsAffected As Integer = cmd.ExecuteNonQuery()
+                        cmd.ExecuteNonQuery()
                     End Using
                     sSQLQuery = "DELETE FROM CASHIO"
                     Using cmd As FbCommand = New FbCommand(sSQLQuery, fbConn)
-                        Dim intRowsAffected As Integer = cmd.ExecuteNonQuery()
+                        cmd.ExecuteNonQuery()
                     End Using
                     sSQLQuery = "DELETE FROM SESSEND"
                     Using cmd As FbCommand = New FbCommand(sSQLQuery, fbConn)
-                        Dim intRowsAffected As Integer = cmd.ExecuteNonQuery()
+                        cmd.ExecuteNonQuery()
                     End Using
                     sSQLQuery = "DELETE FROM SESS"
                     Using cmd As FbCommand = New FbCommand(sSQLQuery, fbConn)
-                        Dim intRowsAffected As Integer = cmd.ExecuteNonQuery()
+                        cmd.ExecuteNonQuery()
                     End Using
                     sSQLQuery = "DELETE FROM ZREP"
                     Using cmd As FbCommand = New FbCommand(sSQLQuery, fbConn)
-                        Dim intRowsAffected As Integer = cmd.ExecuteNonQuery()
+                        cmd.ExecuteNonQuery()
                     End Using
                     sSQLQuery = "DELETE FROM WORKDAYEND"
                     Using cmd As FbCommand = New FbCommand(sSQLQuery, fbConn)
-                        Dim intRowsAffected As Integer = cmd.ExecuteNonQuery()
+                        cmd.ExecuteNonQuery()
                     End Using
                     sSQLQuery = "DELETE FROM WORKDAY"
                     Using cmd As FbCommand = New FbCommand(sSQLQuery, fbConn)
-                        Dim intRowsAffected As Integer = cmd.ExecuteNonQuery()
+                        cmd.ExecuteNonQuery()
                     End Using
                     sSQLQuery = "DELETE FROM SYSLOG"
                     Using cmd As FbCommand = New FbCommand(sSQLQuery, fbConn)
-                        Dim intRowsAffected As Integer = cmd.ExecuteNonQuery()
+                        cmd.ExecuteNonQuery()
                     End Using
                 End If
                 If Me.chkDelPackPRC.Checked Then
@@ -678,13 +678,13 @@ Public Class Form1
                         If tblNamePrice(ctlTblName) <> "" Then
                             sSQLQuery = "DELETE FROM " + tblNamePrice(ctlTblName)
                             Using cmd As FbCommand = New FbCommand(sSQLQuery, fbConn)
-                                Dim intRowsAffected As Integer = cmd.ExecuteNonQuery()
+                                cmd.ExecuteNonQuery()
                             End Using
                             ' The table name is spliced into the SQL. It comes only from
                             ' tblNamePrice, which is filled in code.
                             sSQLQuery = "UPDATE DATASYNCDIRS SET UPDATENUM=0 WHERE DIRNAME='" + tblNamePrice(ctlTblName) + "'"
                             Using cmd As FbCommand = New FbCommand(sSQLQuery, fbConn)
-                                Dim intRowsAffected As Integer = cmd.ExecuteNonQuery()
+                                cmd.ExecuteNonQuery()
                             End Using
                         End If
                     Next
@@ -696,7 +696,7 @@ Public Class Form1
 
                 Using cmd As SqlCommand = New SqlCommand(sSQLQuery, mySQLCashDeskConn)
                     cmd.Parameters.AddWithValue("@lastpk", CLng(Me.txtLastSess.Text))
-                    Dim intRowsAffected As Integer = cmd.ExecuteNonQuery()
+                    cmd.ExecuteNonQuery()
                 End Using
 
                 sSQLQuery = "UPDATE PKHOLDER " & _
@@ -704,7 +704,7 @@ Public Class Form1
                     " WHERE TABLENAME='WORKDAY'"
                 Using cmd As SqlCommand = New SqlCommand(sSQLQuery, mySQLCashDeskConn)
                     cmd.Parameters.AddWithValue("@lastpk", CLng(Me.txtLastWorkDay.Text))
-                    Dim intRowsAffected As Integer = cmd.ExecuteNonQuery()
+                    cmd.ExecuteNonQuery()
                 End Using
 
                 sSQLQuery = "UPDATE PKHOLDER " & _
@@ -712,7 +712,7 @@ Public Class Form1
                     " WHERE TABLENAME='ZREP'"
                 Using cmd As SqlCommand = New SqlCommand(sSQLQuery, mySQLCashDeskConn)
                     cmd.Parameters.AddWithValue("@lastpk", CLng(Me.txtLastZRep.Text))
-                    Dim intRowsAffected As Integer = cmd.ExecuteNonQuery()
+                    cmd.ExecuteNonQuery()
                 End Using
 
                 sSQLQuery = "UPDATE PKHOLDER " & _
@@ -720,44 +720,44 @@ Public Class Form1
                     " WHERE TABLENAME='CASHIO'"
                 Using cmd As SqlCommand = New SqlCommand(sSQLQuery, mySQLCashDeskConn)
                     cmd.Parameters.AddWithValue("@lastpk", CLng(Me.txtLastInput.Text))
-                    Dim intRowsAffected As Integer = cmd.ExecuteNonQuery()
+                    cmd.ExecuteNonQuery()
                 End Using
                 If Me.chkDelSalesData.Checked Then
                     sSQLQuery = "DELETE FROM SALESEXT"
                     Using cmd As SqlCommand = New SqlCommand(sSQLQuery, mySQLCashDeskConn)
-                        Dim intRowsAffected As Integer = cmd.ExecuteNonQuery()
+                        cmd.ExecuteNonQuery()
                     End Using
                     sSQLQuery = "DELETE FROM SALES"
                     Using cmd As SqlCommand = New SqlCommand(sSQLQuery, mySQLCashDeskConn)
-                        Dim intRowsAffected As Integer = cmd.ExecuteNonQuery()
+                        cmd.ExecuteNonQuery()
                     End Using
                     sSQLQuery = "DELETE FROM CASHIO"
                     Using cmd As SqlCommand = New SqlCommand(sSQLQuery, mySQLCashDeskConn)
-                        Dim intRowsAffected As Integer = cmd.ExecuteNonQuery()
+                        cmd.ExecuteNonQuery()
                     End Using
                     sSQLQuery = "DELETE FROM SESSEND"
                     Using cmd As SqlCommand = New SqlCommand(sSQLQuery, mySQLCashDeskConn)
-                        Dim intRowsAffected As Integer = cmd.ExecuteNonQuery()
+                        cmd.ExecuteNonQuery()
                     End Using
                     sSQLQuery = "DELETE FROM SESS"
                     Using cmd As SqlCommand = New SqlCommand(sSQLQuery, mySQLCashDeskConn)
-                        Dim intRowsAffected As Integer = cmd.ExecuteNonQuery()
+                        cmd.ExecuteNonQuery()
                     End Using
                     sSQLQuery = "DELETE FROM ZREP"
                     Using cmd As SqlCommand = New SqlCommand(sSQLQuery, mySQLCashDeskConn)
-                        Dim intRowsAffected As Integer = cmd.ExecuteNonQuery()
+                        cmd.ExecuteNonQuery()
                     End Using
                     sSQLQuery = "DELETE FROM WORKDAYEND"
                     Using cmd As SqlCommand = New SqlCommand(sSQLQuery, mySQLCashDeskConn)
-                        Dim intRowsAffected As Integer = cmd.ExecuteNonQuery()
+                        cmd.ExecuteNonQuery()
                     End Using
                     sSQLQuery = "DELETE FROM WORKDAY"
                     Using cmd As SqlCommand = New SqlCommand(sSQLQuery, mySQLCashDeskConn)
-                        Dim intRowsAffected As Integer = cmd.ExecuteNonQuery()
+                        cmd.ExecuteNonQuery()
                     End Using
                     sSQLQuery = "DELETE FROM SYSLOG"
                     Using cmd As SqlCommand = New SqlCommand(sSQLQuery, mySQLCashDeskConn)
-                        Dim intRowsAffected As Integer = cmd.ExecuteNonQuery()
+                        cmd.ExecuteNonQuery()
                     End Using
                 End If
                 If Me.chkDelPackPRC.Checked Then
@@ -765,11 +765,11 @@ Public Class Form1
                         If tblNamePrice(ctlTblName) <> "" Then
                             sSQLQuery = "DELETE FROM " + tblNamePrice(ctlTblName)
                             Using cmd As SqlCommand = New SqlCommand(sSQLQuery, mySQLCashDeskConn)
-                                Dim intRowsAffected As Integer = cmd.ExecuteNonQuery()
+                                cmd.ExecuteNonQuery()
                             End Using
                             sSQLQuery = "UPDATE DATASYNCDIRS SET UPDATENUM=0 WHERE DIRNAME='" + tblNamePrice(ctlTblName) + "'"
                             Using cmd As SqlCommand = New SqlCommand(sSQLQuery, mySQLCashDeskConn)
-                                Dim intRowsAffected As Integer = cmd.ExecuteNonQuery()
+                                cmd.ExecuteNonQuery()
                             End Using
                         End If
                     Next
