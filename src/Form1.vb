@@ -429,7 +429,7 @@ Public Class Form1
                         End While
                 End Select
             Else
-                GetSingleDataFromDB = CType(0, String)
+                GetSingleDataFromDB = "0"
             End If
         Catch ex As Exception
             Throw
@@ -492,7 +492,7 @@ Public Class Form1
                     Me.dbReader = Nothing
                 End If
             Else
-                GetDataFromCashDesk = CType(0, String)
+                GetDataFromCashDesk = "0"
             End If
         Catch ex As Exception
             Throw
