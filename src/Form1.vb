@@ -431,8 +431,6 @@ Public Class Form1
             Else
                 GetSingleDataFromDB = "0"
             End If
-        Catch ex As Exception
-            Throw
         Finally
             Select Case typeOfSQLDB
                 Case TypeOfSql.SQLServer
@@ -458,45 +456,41 @@ Public Class Form1
     ''' </summary>
     Private Function GetDataFromCashDesk(ByVal dataType As Integer) As String
         Dim sSQLStr As String = ""
-        Try
-            Select Case dataType
-                Case TypeOfData.LastSess
-                    sSQLStr = "SELECT LASTPK FROM PKHOLDER WHERE TABLENAME = 'SESS'"
-                Case TypeOfData.LastWorkDay
-                    sSQLStr = "SELECT LASTPK FROM PKHOLDER WHERE TABLENAME = 'WORKDAY'"
-                Case TypeOfData.LastZRep
-                    sSQLStr = "SELECT LASTPK FROM PKHOLDER WHERE TABLENAME = 'ZREP'"
-                Case TypeOfData.LastInput
-                    sSQLStr = "SELECT LASTPK FROM PKHOLDER WHERE TABLENAME = 'CASHIO'"
-            End Select
-            If sSQLStr <> "" Then
-                If Me.chkFBDB.Checked Then
-                    Me.fbCmd = New FbCommand(sSQLStr)
-                    Me.fbCmd.Connection = Me.fbConn
-                    Me.fbReader = Me.fbCmd.ExecuteReader
-                    While Me.fbReader.Read
-                        GetDataFromCashDesk = Me.fbReader.GetValue(0).ToString()
-                    End While
-                    Me.fbCmd = Nothing
-                    Me.fbReader.Close()
-                    Me.fbReader = Nothing
-                Else
-                    Me.dbCmd = New SqlCommand(sSQLStr)
-                    Me.dbCmd.Connection = Me.mySQLCashDeskConn
-                    Me.dbReader = Me.dbCmd.ExecuteReader
-                    While Me.dbReader.Read
-                        GetDataFromCashDesk = Me.dbReader.GetValue(0).ToString()
-                    End While
-                    Me.dbCmd = Nothing
-                    Me.dbReader.Close()
-                    Me.dbReader = Nothing
-                End If
+        Select Case dataType
+            Case TypeOfData.LastSess
+                sSQLStr = "SELECT LASTPK FROM PKHOLDER WHERE TABLENAME = 'SESS'"
+            Case TypeOfData.LastWorkDay
+                sSQLStr = "SELECT LASTPK FROM PKHOLDER WHERE TABLENAME = 'WORKDAY'"
+            Case TypeOfData.LastZRep
+                sSQLStr = "SELECT LASTPK FROM PKHOLDER WHERE TABLENAME = 'ZREP'"
+            Case TypeOfData.LastInput
+                sSQLStr = "SELECT LASTPK FROM PKHOLDER WHERE TABLENAME = 'CASHIO'"
+        End Select
+        If sSQLStr <> "" Then
+            If Me.chkFBDB.Checked Then
+                Me.fbCmd = New FbCommand(sSQLStr)
+                Me.fbCmd.Connection = Me.fbConn
+                Me.fbReader = Me.fbCmd.ExecuteReader
+                While Me.fbReader.Read
+                    GetDataFromCashDesk = Me.fbReader.GetValue(0).ToString()
+                End While
+                Me.fbCmd = Nothing
+                Me.fbReader.Close()
+                Me.fbReader = Nothing
             Else
-                GetDataFromCashDesk = "0"
+                Me.dbCmd = New SqlCommand(sSQLStr)
+                Me.dbCmd.Connection = Me.mySQLCashDeskConn
+                Me.dbReader = Me.dbCmd.ExecuteReader
+                While Me.dbReader.Read
+                    GetDataFromCashDesk = Me.dbReader.GetValue(0).ToString()
+                End While
+                Me.dbCmd = Nothing
+                Me.dbReader.Close()
+                Me.dbReader = Nothing
             End If
-        Catch ex As Exception
-            Throw
-        End Try
+        Else
+            GetDataFromCashDesk = "0"
+        End If
     End Function
 
 
