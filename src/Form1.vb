@@ -74,9 +74,9 @@ Public Class Form1
         strResultSyslog = ""
         ' The items must exist before the saved SelectedIndex is restored below, and their order
         ' must match TypeOfSql.
-        cbServerType.Items.Insert(0, "MS SQL Server")
-        cbServerType.Items.Insert(1, "PostgreSQL Server")
-        cbServerType.Items.Insert(2, "Firebird")
+        cbServerType.Items.Insert(TypeOfSql.SQLServer, "MS SQL Server")
+        cbServerType.Items.Insert(TypeOfSql.PostgreSQLServer, "PostgreSQL Server")
+        cbServerType.Items.Insert(TypeOfSql.Firebird, "Firebird")
 
         Try
 
