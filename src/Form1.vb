@@ -186,7 +186,7 @@ Public Class Form1
                     ' Only rows still at UPDATENUM 0 are moved to 1. The row count goes into
                     ' strResultSyslog for the check page.
                     Dim sSQLQuery As String = "UPDATE SYSLOG SET UPDATENUM = 1 WHERE UPDATENUM=0"
-                    Dim intRowsAffected As Double
+                    Dim intRowsAffected As Integer
                     Select Case Me.cbServerType.SelectedIndex
                         Case TypeOfSql.SQLServer
                             Using cmd As SqlCommand = New SqlCommand(sSQLQuery, mySQLConn)
