@@ -849,7 +849,7 @@ Public Class Form1
             intDelPackPRC = 0
 
         End If
-        Dim sTablesIncorrect As String = ""
+        Dim sPriceTables As String = ""
         Dim i As Integer
         ' The loop runs 1 to 9 because the array has nine slots, and slot 8 is never filled, so it
         ' appends nothing. A comma follows entries 1 to 7 only, and a line break plus twelve
@@ -857,18 +857,18 @@ Public Class Form1
         ' SAREAMSGSUB, SAREACASHIER, SAREACLNTGRP, " then the break, then "SAREACLNTFORM,
         ' SAREATXTBIN, SAREAPRC".
         For i = 1 To Me.tblNamePrice.Length
-            sTablesIncorrect += tblNamePrice(i - 1)
+            sPriceTables += tblNamePrice(i - 1)
             If i < Me.tblNamePrice.Length - 1 Then
-                sTablesIncorrect += ", "
+                sPriceTables += ", "
 
             End If
             If i Mod 5 = 0 Then
-                sTablesIncorrect = sTablesIncorrect + ControlChars.CrLf + Space(12)
+                sPriceTables = sPriceTables + ControlChars.CrLf + Space(12)
             End If
             ' When PACKPRC is excluded, slot 0 is "" and the first pass leaves only ", ". This
             ' strips it so the list starts with SAREAOFFER.
-            If Microsoft.VisualBasic.Left(sTablesIncorrect, 2) = ", " Then
-                sTablesIncorrect = Mid(sTablesIncorrect, 3)
+            If Microsoft.VisualBasic.Left(sPriceTables, 2) = ", " Then
+                sPriceTables = Mid(sPriceTables, 3)
             End If
         Next
 
@@ -885,13 +885,13 @@ Public Class Form1
             Case 2
                 sLblDelText = sLblDelText + _
                         ";" + ControlChars.CrLf + Space(5) + "- удаление данных из таблиц:" + ControlChars.CrLf + _
-                        Space(10) + "- " + sTablesIncorrect
+                        Space(10) + "- " + sPriceTables
 
             Case 3
                 sLblDelText = sLblDelText + ";" + ControlChars.CrLf + _
                         Space(5) + "- удаление данных из таблиц:" + ControlChars.CrLf + _
                             Space(10) + "- SALES, SALESEXT, CASHIO, WORKDAY, WORKDAYEND, SESS, SESSEND, ZREP;" + ControlChars.CrLf + _
-                            Space(10) + "- " + sTablesIncorrect
+                            Space(10) + "- " + sPriceTables
 
 
         End Select
