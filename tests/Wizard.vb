@@ -30,9 +30,9 @@ Friend Class Wizard
 
     Private Sub AnswerBoxes(sender As Object, e As EventArgs) Handles BoxTimer.Tick
         For Each box As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) f.GetType().Name = "MessageBoxForm").ToList()
-            Dim fields As Type = box.GetType()
-            Messages.Add(CStr(fields.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box)))
-            Dim buttons As MessageBoxButtons = fields.GetField("msgbox_buttons", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box)
+            Dim boxType As Type = box.GetType()
+            Messages.Add(CStr(boxType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box)))
+            Dim buttons As MessageBoxButtons = boxType.GetField("msgbox_buttons", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box)
             box.DialogResult = If(buttons = MessageBoxButtons.YesNo, Answer, DialogResult.OK)
         Next
     End Sub
